@@ -14,7 +14,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport
 
         If Not Page.IsPostBack Then
 
-            Passwordstate.Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
+            Passwordstate.Common.QuerySessionStatus(Page.Request.Url.PathAndQuery)
 
             litHead.Text = System.Environment.NewLine & Passwordstate.Common.ReturnCSSStyling()
 
