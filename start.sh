@@ -22,7 +22,8 @@ http {
     scgi_temp_path $run/scgi;
     server {
         listen 127.0.0.1:$port;
-        location ~ ^/(obj|Passwordstate)/ { return 404; }
+        # As IIS does, the data files and the build output are not served.
+        location ~ ^/(App_Data|bin|obj)/ { return 404; }
         # The two plain-markup pages hold no code: nginx serves them as they are.
         location ~ ^/(error/nonsecurityadmin|admin/passwordresetportal/reporting/default)\.aspx\$ {
             root $here/src;
@@ -40,7 +41,7 @@ http {
 CONF
 trap 'kill $(jobs -p) 2>/dev/null; rm -rf "$run"' EXIT
 trap 'exit 0' INT TERM
-MONO_IOMAP=all fastcgi-mono-server4 /applications=/:"$here/src" /socket=tcp:127.0.0.1:$fastcgi_port &
+fastcgi-mono-server4 /applications=/:"$here/src" /socket=tcp:127.0.0.1:$fastcgi_port &
 nginx -c "$run/nginx.conf" -g 'daemon off;' &
 echo "Serving on http://127.0.0.1:$port/"
 wait -n
