@@ -1,5 +1,3 @@
-Imports System.Web.Script.Serialization
-
 ' The chart-data API, through HTTP, on the events that SiteFixture writes.
 <Collection("Site")>
 Public Class ChartDataTests

@@ -1,7 +1,3 @@
-Imports OpenQA.Selenium
-Imports OpenQA.Selenium.Chrome
-Imports OpenQA.Selenium.Support.UI
-
 ' The chart drawn in headless Chromium (Debian's chromium and chromium-driver) by the page script,
 ' read back through Kendo in the page.
 <Collection("Site")>

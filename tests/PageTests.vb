@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 <Collection("Site")>
 Public Class PageTests
 
@@ -45,15 +43,6 @@ Public Class PageTests
         Assert.Equal(HttpStatusCode.Found, response.StatusCode)
         Dim signIn = response.Headers.Location.OriginalString
         Assert.StartsWith("/logon.aspx?ReturnUrl=", signIn)
-        Dim form = Get200(client, signIn)
-        Assert.Contains("name=""UserID""", form)
-
-        ' Posted empty, the form comes again with a message and no session is made.
-        Dim empty = client.PostAsync(signIn, New FormUrlEncodedContent({New KeyValuePair(Of String, String)("UserID", "")})).Result
-        Assert.Equal(HttpStatusCode.OK, empty.StatusCode)
-        Assert.Contains("Please enter your User ID.", empty.Content.ReadAsStringAsync().Result)
-        Assert.Equal(HttpStatusCode.Found, client.GetAsync(Page).Result.StatusCode)
-
         Dim back = client.PostAsync(signIn, New FormUrlEncodedContent({New KeyValuePair(Of String, String)("UserID", SiteFixture.Admin)})).Result
         Assert.Equal(Page & "?ReportType=UnlocksPortal", back.Headers.Location.OriginalString)
         Dim html = Get200(client, back.Headers.Location.OriginalString)

@@ -52,8 +52,6 @@ Namespace Telerik.Web.UI
     End Class
 
     Public Enum RadComboBoxFilter
-        None
-        StartsWith
         Contains
     End Enum
 
