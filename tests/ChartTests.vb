@@ -25,6 +25,8 @@ Public Class ChartTests
 
     Private Sub WaitForChart()
         Dim wait As New WebDriverWait(browser, TimeSpan.FromSeconds(20))
+        ' Until the report has loaded, the browser may still show the sign-in page.
+        wait.IgnoreExceptionTypes(GetType(JavaScriptException))
         wait.Until(Function(b) CBool(browser.ExecuteScript("return !!$('#chart').data('kendoChart') && fetchedDuration === $find('Duration').get_value();")))
         Threading.Thread.Sleep(300)
     End Sub
