@@ -46,13 +46,13 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Property
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control2() As LiteralControl
+    Private Function __BuildControlPageStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html>" & vbCrLf & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf)
         Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control4() As HtmlLink
+    Private Function __BuildControlThemeLink() As HtmlLink
         Dim link As New HtmlLink()
         ' HtmlLink resolves the leading "~" against the application root.
         link.Href = "~/App_Themes/stylesheet-8000.css"
@@ -62,7 +62,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control5() As HtmlLink
+    Private Function __BuildControlDataVizLink() As HtmlLink
         Dim link As New HtmlLink()
         link.Href = "~/App_Themes/DataViz/2016.3.914/kendo.dataviz.min.css"
         CType(link, IAttributeAccessor).SetAttribute("rel", "stylesheet")
@@ -71,7 +71,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control6() As LiteralControl
+    Private Function __BuildControlScripts() As LiteralControl
         ' These script paths are written verbatim and never resolved. Unlike the "~" stylesheet
         ' links, they always point at the site root.
         Dim literal As New LiteralControl(vbCrLf &
@@ -86,7 +86,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control7() As HtmlTitle
+    Private Function __BuildControlTitle() As HtmlTitle
         Dim title As New HtmlTitle()
         Return title
     End Function
@@ -137,11 +137,11 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control3() As HtmlHead
+    Private Function __BuildControlHead() As HtmlHead
         ' Page.Header refers to this control. Telerik controls add their skin stylesheets through
         ' it, so the head has to be a server control.
         Dim head As New HtmlHead("head")
-        Dim themeLink As HtmlLink = __BuildControl__control4()
+        Dim themeLink As HtmlLink = __BuildControlThemeLink()
         Dim dataVizLink As HtmlLink
         Dim scripts As LiteralControl
         Dim title As HtmlTitle
@@ -151,11 +151,11 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' Children render in the order they are added: stylesheets, then scripts, then title,
         ' litHead and the code block. The code block comes after the script includes.
         parser.AddParsedSubObject(themeLink)
-        dataVizLink = __BuildControl__control5()
+        dataVizLink = __BuildControlDataVizLink()
         parser.AddParsedSubObject(dataVizLink)
-        scripts = __BuildControl__control6()
+        scripts = __BuildControlScripts()
         parser.AddParsedSubObject(scripts)
-        title = __BuildControl__control7()
+        title = __BuildControlTitle()
         parser.AddParsedSubObject(title)
         headLiteral = __BuildControllitHead()
         parser.AddParsedSubObject(headLiteral)
@@ -165,13 +165,13 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control8() As LiteralControl
+    Private Function __BuildControlBodyStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & "    <body>" & vbCrLf & "        ")
         Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control9() As LiteralControl
+    Private Function __BuildControlFormStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & "            ")
         Return literal
     End Function
@@ -188,13 +188,13 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control10() As LiteralControl
+    Private Function __BuildControlAfterScriptManager() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & "            ")
         Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control14() As AjaxUpdatedControl
+    Private Function __BuildControlRefreshButtonUpdatedControl() As AjaxUpdatedControl
         Dim updated As New AjaxUpdatedControl()
         updated.ControlID = "RefreshButton"
         ' The updated control is wrapped inline, so the Ajax wrapper does not add a block-level
@@ -204,24 +204,24 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControl__control13(__ctrl As AjaxUpdatedControlsCollection)
-        Dim updated As AjaxUpdatedControl = __BuildControl__control14()
+    Private Sub __BuildControlRefreshButtonUpdatedControls(__ctrl As AjaxUpdatedControlsCollection)
+        Dim updated As AjaxUpdatedControl = __BuildControlRefreshButtonUpdatedControl()
         __ctrl.Add(updated)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control12() As AjaxSetting
+    Private Function __BuildControlRefreshButtonSetting() As AjaxSetting
         Dim setting As New AjaxSetting()
         ' The setting names "RefreshButton" as both the control that starts the request and the
         ' control that is updated, so its postbacks refresh only that control.
         setting.AjaxControlID = "RefreshButton"
-        __BuildControl__control13(setting.UpdatedControls)
+        __BuildControlRefreshButtonUpdatedControls(setting.UpdatedControls)
         Return setting
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControl__control11(__ctrl As AjaxSettingsCollection)
-        Dim setting As AjaxSetting = __BuildControl__control12()
+    Private Sub __BuildControlAjaxSettings(__ctrl As AjaxSettingsCollection)
+        Dim setting As AjaxSetting = __BuildControlRefreshButtonSetting()
         __ctrl.Add(setting)
     End Sub
 
@@ -235,12 +235,12 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         manager.ID = "RadAjaxManager1"
         ' This value goes on as a plain attribute string, not through a typed property.
         CType(manager, IAttributeAccessor).SetAttribute("AsyncPostBackTimeout", "3600")
-        __BuildControl__control11(manager.AjaxSettings)
+        __BuildControlAjaxSettings(manager.AjaxSettings)
         Return manager
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control15() As LiteralControl
+    Private Function __BuildControlOuterStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "            <div id=""outerPageContainer"" class=""outerPageContainer"">" & vbCrLf &
             "                ")
@@ -248,7 +248,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control16() As LiteralControl
+    Private Function __BuildControlContainerStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "                    <div id=""innerPageContainer"" class=""innerPageContainer"" style=""overflow: visible;"">" & vbCrLf &
             "                        <div id=""paddingContainer"" class=""paddingContainer"">" & vbCrLf &
@@ -268,7 +268,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control17() As LiteralControl
+    Private Function __BuildControlTitleText() As LiteralControl
         Dim literal As New LiteralControl("&nbsp;Password Reset Portal Reporting</div> " & vbCrLf &
             "                        <div class=""line"" style=""width: 265px;""></div>   " & vbCrLf &
             "                            <strong>Report Name: </strong>")
@@ -285,7 +285,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control18() As LiteralControl
+    Private Function __BuildControlDescriptionText() As LiteralControl
         Dim literal As New LiteralControl("<br />" & vbCrLf &
             "                            <strong>Report Description: </strong>")
         Return literal
@@ -301,7 +301,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control19() As LiteralControl
+    Private Function __BuildControlStyleStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "                            <br /><br />" & vbCrLf &
             "                        <div>" & vbCrLf & vbCrLf &
@@ -330,14 +330,14 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control20() As LiteralControl
+    Private Function __BuildControlTypeText() As LiteralControl
         Dim literal As New LiteralControl("</strong>" & vbCrLf &
             "                                                            ")
         Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control22() As ListItem
+    Private Function __BuildControlAreaItem() As ListItem
         Dim item As New ListItem()
         item.Value = "area"
         item.Text = "Area"
@@ -345,7 +345,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control23() As ListItem
+    Private Function __BuildControlLineItem() As ListItem
         Dim item As New ListItem()
         item.Value = "line"
         ' "Line" is the initial selection, so the first chart is drawn as a line chart.
@@ -355,7 +355,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control24() As ListItem
+    Private Function __BuildControlColumnItem() As ListItem
         Dim item As New ListItem()
         item.Value = "column"
         ' The text says "Bar", but the value sent to the chart script is "column". The script
@@ -365,12 +365,12 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControl__control21(__ctrl As ListItemCollection)
-        Dim areaItem As ListItem = __BuildControl__control22()
+    Private Sub __BuildControlGraphTypeItems(__ctrl As ListItemCollection)
+        Dim areaItem As ListItem = __BuildControlAreaItem()
         __ctrl.Add(areaItem)
-        Dim lineItem As ListItem = __BuildControl__control23()
+        Dim lineItem As ListItem = __BuildControlLineItem()
         __ctrl.Add(lineItem)
-        Dim columnItem As ListItem = __BuildControl__control24()
+        Dim columnItem As ListItem = __BuildControlColumnItem()
         __ctrl.Add(columnItem)
     End Sub
 
@@ -385,12 +385,12 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' calls redrawChart().
         CType(list, IAttributeAccessor).SetAttribute("onclick", "redrawChart();")
         CType(list, IAttributeAccessor).SetAttribute("style", "float: left;")
-        __BuildControl__control21(list.Items)
+        __BuildControlGraphTypeItems(list.Items)
         Return list
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control25() As LiteralControl
+    Private Function __BuildControlThemeStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "                                                            </td>" & vbCrLf &
             "                                                            <td style=""vertical-align: top; width: 20px;"">&nbsp;</td>" & vbCrLf &
@@ -411,14 +411,14 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control26() As LiteralControl
+    Private Function __BuildControlThemeText() As LiteralControl
         Dim literal As New LiteralControl("</strong>  " & vbCrLf &
             "                                                                ")
         Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control28() As RadComboBoxItem
+    Private Function __BuildControlDefaultThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Default"
@@ -427,7 +427,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control29() As RadComboBoxItem
+    Private Function __BuildControlBlueOpalThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Blue Opal"
@@ -436,7 +436,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control30() As RadComboBoxItem
+    Private Function __BuildControlBootstrapThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Bootstrap"
@@ -445,7 +445,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control31() As RadComboBoxItem
+    Private Function __BuildControlSilverThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Silver"
@@ -454,7 +454,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control32() As RadComboBoxItem
+    Private Function __BuildControlUniformThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Uniform"
@@ -463,7 +463,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control33() As RadComboBoxItem
+    Private Function __BuildControlMetroThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Metro"
@@ -472,7 +472,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control34() As RadComboBoxItem
+    Private Function __BuildControlBlackThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Black"
@@ -481,7 +481,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control35() As RadComboBoxItem
+    Private Function __BuildControlMetroBlackThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Metro Black"
@@ -490,7 +490,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control36() As RadComboBoxItem
+    Private Function __BuildControlHighContrastThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "High Contrast"
@@ -499,7 +499,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control37() As RadComboBoxItem
+    Private Function __BuildControlMoonlightThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Moonlight"
@@ -508,41 +508,41 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control38() As RadComboBoxItem
+    Private Function __BuildControlFlatThemeItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Flat"
         item.Value = "flat"
         ' "Flat" is the preselected theme. Items appear in the order they are added in
-        ' __BuildControl__control27.
+        ' __BuildControlThemeItems.
         item.Selected = True
         Return item
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControl__control27(__ctrl As RadComboBoxItemCollection)
-        Dim defaultItem As RadComboBoxItem = __BuildControl__control28()
+    Private Sub __BuildControlThemeItems(__ctrl As RadComboBoxItemCollection)
+        Dim defaultItem As RadComboBoxItem = __BuildControlDefaultThemeItem()
         __ctrl.Add(defaultItem)
         Dim moonlightItem, flatItem As RadComboBoxItem
-        Dim blueOpalItem As RadComboBoxItem = __BuildControl__control29()
+        Dim blueOpalItem As RadComboBoxItem = __BuildControlBlueOpalThemeItem()
         __ctrl.Add(blueOpalItem)
-        Dim bootstrapItem As RadComboBoxItem = __BuildControl__control30()
+        Dim bootstrapItem As RadComboBoxItem = __BuildControlBootstrapThemeItem()
         __ctrl.Add(bootstrapItem)
-        Dim silverItem As RadComboBoxItem = __BuildControl__control31()
+        Dim silverItem As RadComboBoxItem = __BuildControlSilverThemeItem()
         __ctrl.Add(silverItem)
-        Dim uniformItem As RadComboBoxItem = __BuildControl__control32()
+        Dim uniformItem As RadComboBoxItem = __BuildControlUniformThemeItem()
         __ctrl.Add(uniformItem)
-        Dim metroItem As RadComboBoxItem = __BuildControl__control33()
+        Dim metroItem As RadComboBoxItem = __BuildControlMetroThemeItem()
         __ctrl.Add(metroItem)
-        Dim blackItem As RadComboBoxItem = __BuildControl__control34()
+        Dim blackItem As RadComboBoxItem = __BuildControlBlackThemeItem()
         __ctrl.Add(blackItem)
-        Dim metroBlackItem As RadComboBoxItem = __BuildControl__control35()
+        Dim metroBlackItem As RadComboBoxItem = __BuildControlMetroBlackThemeItem()
         __ctrl.Add(metroBlackItem)
-        Dim highContrastItem As RadComboBoxItem = __BuildControl__control36()
+        Dim highContrastItem As RadComboBoxItem = __BuildControlHighContrastThemeItem()
         __ctrl.Add(highContrastItem)
-        moonlightItem = __BuildControl__control37()
+        moonlightItem = __BuildControlMoonlightThemeItem()
         __ctrl.Add(moonlightItem)
-        flatItem = __BuildControl__control38()
+        flatItem = __BuildControlFlatThemeItem()
         __ctrl.Add(flatItem)
     End Sub
 
@@ -567,12 +567,12 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' arguments when the selection changes.
         combo.OnClientSelectedIndexChanged = "redrawChart"
         CType(combo, IAttributeAccessor).SetAttribute("style", "float: left; margin-left: 5px;")
-        __BuildControl__control27(combo.Items)
+        __BuildControlThemeItems(combo.Items)
         Return combo
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control39() As LiteralControl
+    Private Function __BuildControlStackedStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "                                                            </td>" & vbCrLf &
             "                                                        </tr>" & vbCrLf &
@@ -594,14 +594,14 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control40() As LiteralControl
+    Private Function __BuildControlStackedText() As LiteralControl
         Dim literal As New LiteralControl("</strong>" & vbCrLf &
             "                                                ")
         Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control42() As ListItem
+    Private Function __BuildControlYesItem() As ListItem
         Dim item As New ListItem()
         item.Value = "True"
         item.Text = "Yes"
@@ -609,7 +609,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control43() As ListItem
+    Private Function __BuildControlNoItem() As ListItem
         Dim item As New ListItem()
         item.Value = "False"
         ' "No" is preselected, so the chart starts unstacked.
@@ -619,10 +619,10 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControl__control41(__ctrl As ListItemCollection)
-        Dim yesItem As ListItem = __BuildControl__control42()
+    Private Sub __BuildControlStackedItems(__ctrl As ListItemCollection)
+        Dim yesItem As ListItem = __BuildControlYesItem()
         __ctrl.Add(yesItem)
-        Dim noItem As ListItem = __BuildControl__control43()
+        Dim noItem As ListItem = __BuildControlNoItem()
         __ctrl.Add(noItem)
     End Sub
 
@@ -635,12 +635,12 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         list.RepeatDirection = RepeatDirection.Horizontal
         CType(list, IAttributeAccessor).SetAttribute("onclick", "redrawChart();")
         CType(list, IAttributeAccessor).SetAttribute("style", "float: left;")
-        __BuildControl__control41(list.Items)
+        __BuildControlStackedItems(list.Items)
         Return list
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control44() As LiteralControl
+    Private Function __BuildControlFiltersStart() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "                                              </div>" & vbCrLf &
             "                                         </fieldset>" & vbCrLf &
@@ -659,7 +659,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control46() As RadComboBoxItem
+    Private Function __BuildControlThisMonthItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "This Month"
@@ -671,7 +671,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control47() As RadComboBoxItem
+    Private Function __BuildControlPast30DaysItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Past 30 Days"
@@ -682,7 +682,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control48() As RadComboBoxItem
+    Private Function __BuildControlPast6MonthsItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Past 6 Months"
@@ -691,7 +691,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control49() As RadComboBoxItem
+    Private Function __BuildControlPastYearItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Past Year"
@@ -700,7 +700,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control50() As RadComboBoxItem
+    Private Function __BuildControlPast18MonthsItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Past 1.5 Years"
@@ -709,7 +709,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control51() As RadComboBoxItem
+    Private Function __BuildControlPast2YearsItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Past 2 Years"
@@ -718,7 +718,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control52() As RadComboBoxItem
+    Private Function __BuildControlPast30MonthsItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Past 2.5 Years"
@@ -727,7 +727,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control53() As RadComboBoxItem
+    Private Function __BuildControlPast3YearsItem() As RadComboBoxItem
         Dim item As New RadComboBoxItem()
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Past 3 Years"
@@ -736,22 +736,22 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControl__control45(__ctrl As RadComboBoxItemCollection)
-        Dim thisMonthItem As RadComboBoxItem = __BuildControl__control46()
+    Private Sub __BuildControlDurationItems(__ctrl As RadComboBoxItemCollection)
+        Dim thisMonthItem As RadComboBoxItem = __BuildControlThisMonthItem()
         __ctrl.Add(thisMonthItem)
-        Dim past30DaysItem As RadComboBoxItem = __BuildControl__control47()
+        Dim past30DaysItem As RadComboBoxItem = __BuildControlPast30DaysItem()
         __ctrl.Add(past30DaysItem)
-        Dim past6MonthsItem As RadComboBoxItem = __BuildControl__control48()
+        Dim past6MonthsItem As RadComboBoxItem = __BuildControlPast6MonthsItem()
         __ctrl.Add(past6MonthsItem)
-        Dim pastYearItem As RadComboBoxItem = __BuildControl__control49()
+        Dim pastYearItem As RadComboBoxItem = __BuildControlPastYearItem()
         __ctrl.Add(pastYearItem)
-        Dim past18MonthsItem As RadComboBoxItem = __BuildControl__control50()
+        Dim past18MonthsItem As RadComboBoxItem = __BuildControlPast18MonthsItem()
         __ctrl.Add(past18MonthsItem)
-        Dim past2YearsItem As RadComboBoxItem = __BuildControl__control51()
+        Dim past2YearsItem As RadComboBoxItem = __BuildControlPast2YearsItem()
         __ctrl.Add(past2YearsItem)
-        Dim past30MonthsItem As RadComboBoxItem = __BuildControl__control52()
+        Dim past30MonthsItem As RadComboBoxItem = __BuildControlPast30MonthsItem()
         __ctrl.Add(past30MonthsItem)
-        Dim past3YearsItem As RadComboBoxItem = __BuildControl__control53()
+        Dim past3YearsItem As RadComboBoxItem = __BuildControlPast3YearsItem()
         __ctrl.Add(past3YearsItem)
     End Sub
 
@@ -772,12 +772,12 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         combo.AllowCustomText = False
         combo.MarkFirstMatch = False
         combo.OnClientSelectedIndexChanged = "redrawChart"
-        __BuildControl__control45(combo.Items)
+        __BuildControlDurationItems(combo.Items)
         Return combo
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control54() As LiteralControl
+    Private Function __BuildControlChartArea() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "                                                        </td>" & vbCrLf &
             "                                                        <td style=""width: 10px; vertical-align: top;"">&nbsp;</td>" & vbCrLf &
@@ -804,7 +804,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control55() As LiteralControl
+    Private Function __BuildControlReturnCaption() As LiteralControl
         Dim literal As New LiteralControl("Return to Reports")
         Return literal
     End Function
@@ -819,20 +819,20 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' With validation off, this button posts back even if other inputs on the page fail
         ' validation.
         button.CausesValidation = False
-        Dim caption As LiteralControl = __BuildControl__control55()
+        Dim caption As LiteralControl = __BuildControlReturnCaption()
         Dim parser As IParserAccessor = button
         parser.AddParsedSubObject(caption)
         Return button
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control56() As LiteralControl
+    Private Function __BuildControlSpacer() As LiteralControl
         Dim literal As New LiteralControl("&nbsp;" & vbCrLf & "                        ")
         Return literal
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control57() As LiteralControl
+    Private Function __BuildControlExportCaption() As LiteralControl
         Dim literal As New LiteralControl("Export to PDF")
         Return literal
     End Function
@@ -848,14 +848,14 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' "return false" cancels the LinkButton's postback, so the PDF export runs entirely in the
         ' browser through ExportGraphToPDF.
         button.OnClientClick = "ExportGraphToPDF(); return false;"
-        Dim caption As LiteralControl = __BuildControl__control57()
+        Dim caption As LiteralControl = __BuildControlExportCaption()
         Dim parser As IParserAccessor = button
         parser.AddParsedSubObject(caption)
         Return button
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control58() As LiteralControl
+    Private Function __BuildControlContainerEnd() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf &
             "                        " & vbCrLf &
             "                    </div>" & vbCrLf &
@@ -879,62 +879,62 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' The panel's children render in the order they are added here, and the literals open and
         ' close the surrounding HTML. Moving one control means moving its neighbouring literals
         ' with it.
-        Dim containerStart As LiteralControl = __BuildControl__control16()
+        Dim containerStart As LiteralControl = __BuildControlContainerStart()
         parser = panel
         parser.AddParsedSubObject(containerStart)
         Dim titleImage As Image = __BuildControlImage1()
         parser.AddParsedSubObject(titleImage)
-        Dim titleText As LiteralControl = __BuildControl__control17()
+        Dim titleText As LiteralControl = __BuildControlTitleText()
         parser.AddParsedSubObject(titleText)
         Dim nameLabel As Label = __BuildControlReportName()
         parser.AddParsedSubObject(nameLabel)
-        Dim descriptionText As LiteralControl = __BuildControl__control18()
+        Dim descriptionText As LiteralControl = __BuildControlDescriptionText()
         parser.AddParsedSubObject(descriptionText)
         Dim descriptionLabel As Label = __BuildControlReportDescription()
         parser.AddParsedSubObject(descriptionLabel)
-        Dim styleStart As LiteralControl = __BuildControl__control19()
+        Dim styleStart As LiteralControl = __BuildControlStyleStart()
         parser.AddParsedSubObject(styleStart)
         Dim typeLabel As Label = __BuildControlLabel1()
         parser.AddParsedSubObject(typeLabel)
-        Dim typeText As LiteralControl = __BuildControl__control20()
+        Dim typeText As LiteralControl = __BuildControlTypeText()
         parser.AddParsedSubObject(typeText)
         Dim typeList As RadioButtonList = __BuildControlStatisticsGraphType()
         parser.AddParsedSubObject(typeList)
-        Dim themeStart As LiteralControl = __BuildControl__control25()
+        Dim themeStart As LiteralControl = __BuildControlThemeStart()
         parser.AddParsedSubObject(themeStart)
         Dim themeLabel As Label = __BuildControlLabel3()
         parser.AddParsedSubObject(themeLabel)
-        Dim themeText As LiteralControl = __BuildControl__control26()
+        Dim themeText As LiteralControl = __BuildControlThemeText()
         parser.AddParsedSubObject(themeText)
         Dim themeCombo As RadComboBox = __BuildControlStatisticsGraphTheme()
         parser.AddParsedSubObject(themeCombo)
-        Dim stackedStart As LiteralControl = __BuildControl__control39()
+        Dim stackedStart As LiteralControl = __BuildControlStackedStart()
         parser.AddParsedSubObject(stackedStart)
         Dim stackedLabel As Label = __BuildControlLabel2()
         parser.AddParsedSubObject(stackedLabel)
-        Dim stackedText As LiteralControl = __BuildControl__control40()
+        Dim stackedText As LiteralControl = __BuildControlStackedText()
         parser.AddParsedSubObject(stackedText)
         Dim stackedList As RadioButtonList = __BuildControlStatisticsGraphStacked()
         parser.AddParsedSubObject(stackedList)
-        Dim filtersStart As LiteralControl = __BuildControl__control44()
+        Dim filtersStart As LiteralControl = __BuildControlFiltersStart()
         parser.AddParsedSubObject(filtersStart)
         Dim durationCombo As RadComboBox = __BuildControlDuration()
         parser.AddParsedSubObject(durationCombo)
-        Dim chartArea As LiteralControl = __BuildControl__control54()
+        Dim chartArea As LiteralControl = __BuildControlChartArea()
         parser.AddParsedSubObject(chartArea)
         Dim returnLink As LinkButton = __BuildControlReturnButton()
         parser.AddParsedSubObject(returnLink)
-        Dim spacer As LiteralControl = __BuildControl__control56()
+        Dim spacer As LiteralControl = __BuildControlSpacer()
         parser.AddParsedSubObject(spacer)
         Dim exportLink As LinkButton = __BuildControlExportButton()
         parser.AddParsedSubObject(exportLink)
-        Dim containerEnd As LiteralControl = __BuildControl__control58()
+        Dim containerEnd As LiteralControl = __BuildControlContainerEnd()
         parser.AddParsedSubObject(containerEnd)
         Return panel
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control59() As LiteralControl
+    Private Function __BuildControlOuterEnd() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & "            </div>" & vbCrLf & vbCrLf)
         Return literal
     End Function
@@ -972,7 +972,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control60() As LiteralControl
+    Private Function __BuildControlHiddenFields() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & vbCrLf & "             <!-- Hidden fields -->" & vbCrLf & "            ")
         Return literal
     End Function
@@ -990,7 +990,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control61() As LiteralControl
+    Private Function __BuildControlFormEnd() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & "        ")
         Return literal
     End Function
@@ -1000,7 +1000,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         Dim form As New HtmlForm()
         form1 = form
         form.ID = "form1"
-        Dim formStart As LiteralControl = __BuildControl__control9()
+        Dim formStart As LiteralControl = __BuildControlFormStart()
         Dim hiddenBox As TextBox
         Dim formEnd As LiteralControl
         Dim scriptManager As RadScriptManager
@@ -1017,31 +1017,31 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' those controls need it to exist first.
         scriptManager = __BuildControlRadScriptManager1()
         parser.AddParsedSubObject(scriptManager)
-        afterScriptManager = __BuildControl__control10()
+        afterScriptManager = __BuildControlAfterScriptManager()
         parser.AddParsedSubObject(afterScriptManager)
         ajaxManager = __BuildControlRadAjaxManager1()
         parser.AddParsedSubObject(ajaxManager)
-        outerStart = __BuildControl__control15()
+        outerStart = __BuildControlOuterStart()
         parser.AddParsedSubObject(outerStart)
         panel = __BuildControlMainPanel()
         parser.AddParsedSubObject(panel)
-        outerEnd = __BuildControl__control59()
+        outerEnd = __BuildControlOuterEnd()
         parser.AddParsedSubObject(outerEnd)
         ' The code block renders after MainPanel, so the controls whose IDs it embeds are already
         ' in the page above the script.
         codeBlock = __BuildControlRadCodeBlock4()
         parser.AddParsedSubObject(codeBlock)
-        hiddenFields = __BuildControl__control60()
+        hiddenFields = __BuildControlHiddenFields()
         parser.AddParsedSubObject(hiddenFields)
         hiddenBox = __BuildControlgraphStyle()
         parser.AddParsedSubObject(hiddenBox)
-        formEnd = __BuildControl__control61()
+        formEnd = __BuildControlFormEnd()
         parser.AddParsedSubObject(formEnd)
         Return form
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControl__control62() As LiteralControl
+    Private Function __BuildControlPageEnd() As LiteralControl
         Dim literal As New LiteralControl(vbCrLf & "    </body>" & vbCrLf & "</html>")
         Return literal
     End Function
@@ -1054,20 +1054,20 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' Culture is set before any control is created, so text and number formatting inside the
         ' tree use the chosen culture.
         InitializeCulture()
-        Dim pageStart As LiteralControl = __BuildControl__control2()
+        Dim pageStart As LiteralControl = __BuildControlPageStart()
         Dim head As HtmlHead
         Dim bodyStart As LiteralControl
         Dim form As HtmlForm
         Dim pageEnd As LiteralControl
         Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(pageStart)
-        head = __BuildControl__control3()
+        head = __BuildControlHead()
         parser.AddParsedSubObject(head)
-        bodyStart = __BuildControl__control8()
+        bodyStart = __BuildControlBodyStart()
         parser.AddParsedSubObject(bodyStart)
         form = __BuildControlform1()
         parser.AddParsedSubObject(form)
-        pageEnd = __BuildControl__control62()
+        pageEnd = __BuildControlPageEnd()
         parser.AddParsedSubObject(pageEnd)
     End Sub
 
