@@ -111,29 +111,29 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         Return codeBlock
     End Function
 
-    Private Sub __RenderRadCodeBlock1(__w As HtmlTextWriter, parameterContainer As Control)
+    Private Sub __RenderRadCodeBlock1(writer As HtmlTextWriter, parameterContainer As Control)
         ' The resource is written in back-to-back slices: 0–1250, 1250–1605 and 1605–3904. Each
         ' slice must start where the one before ended, so changing one length shifts every later
         ' offset, including those used by RadCodeBlock4.
-        Me.WriteUTF8ResourceString(__w, 0, 1250, True)
+        Me.WriteUTF8ResourceString(writer, 0, 1250, True)
         ' Backslashes in the user ID are written as "¿", and the "';" that follows closes the
         ' quoted script value. Session returns Object, so Replace is called late-bound, and it
         ' fails if the session has no UserID.
-        __w.Write(Session("UserID").Replace("\", "¿"))
-        __w.Write("';" & vbCrLf & "            var WebCharts = '")
-        __w.Write(Session("WebCharts"))
-        Me.WriteUTF8ResourceString(__w, 1250, 355, True)
+        writer.Write(Session("UserID").Replace("\", "¿"))
+        writer.Write("';" & vbCrLf & "            var WebCharts = '")
+        writer.Write(Session("WebCharts"))
+        Me.WriteUTF8ResourceString(writer, 1250, 355, True)
         ' The combo's rendered ID depends on its naming containers, so it is read here at render
         ' time rather than hard-coded in the script.
-        __w.Write(Duration.ClientID)
-        __w.Write(""");" & vbCrLf &
+        writer.Write(Duration.ClientID)
+        writer.Write(""");" & vbCrLf &
             "            var durationValue = duration.get_value();" & vbCrLf & vbCrLf &
             "            //We need to define the URL for each of the different calls to the API" & vbCrLf &
             "            var ReportType = '")
         ' The query value is escaped for a single-quoted script string. If ReportType is absent,
         ' an empty string is written.
-        __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request.QueryString("ReportType")))
-        Me.WriteUTF8ResourceString(__w, 1605, 2299, True)
+        writer.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request.QueryString("ReportType")))
+        Me.WriteUTF8ResourceString(writer, 1605, 2299, True)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -204,9 +204,9 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControlRefreshButtonUpdatedControls(__ctrl As AjaxUpdatedControlsCollection)
+    Private Sub __BuildControlRefreshButtonUpdatedControls(updatedControls As AjaxUpdatedControlsCollection)
         Dim updated As AjaxUpdatedControl = __BuildControlRefreshButtonUpdatedControl()
-        __ctrl.Add(updated)
+        updatedControls.Add(updated)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -220,9 +220,9 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControlAjaxSettings(__ctrl As AjaxSettingsCollection)
+    Private Sub __BuildControlAjaxSettings(settings As AjaxSettingsCollection)
         Dim setting As AjaxSetting = __BuildControlRefreshButtonSetting()
-        __ctrl.Add(setting)
+        settings.Add(setting)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -365,13 +365,13 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControlGraphTypeItems(__ctrl As ListItemCollection)
+    Private Sub __BuildControlGraphTypeItems(items As ListItemCollection)
         Dim areaItem As ListItem = __BuildControlAreaItem()
-        __ctrl.Add(areaItem)
+        items.Add(areaItem)
         Dim lineItem As ListItem = __BuildControlLineItem()
-        __ctrl.Add(lineItem)
+        items.Add(lineItem)
         Dim columnItem As ListItem = __BuildControlColumnItem()
-        __ctrl.Add(columnItem)
+        items.Add(columnItem)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -520,30 +520,30 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControlThemeItems(__ctrl As RadComboBoxItemCollection)
+    Private Sub __BuildControlThemeItems(items As RadComboBoxItemCollection)
         Dim defaultItem As RadComboBoxItem = __BuildControlDefaultThemeItem()
-        __ctrl.Add(defaultItem)
+        items.Add(defaultItem)
         Dim moonlightItem, flatItem As RadComboBoxItem
         Dim blueOpalItem As RadComboBoxItem = __BuildControlBlueOpalThemeItem()
-        __ctrl.Add(blueOpalItem)
+        items.Add(blueOpalItem)
         Dim bootstrapItem As RadComboBoxItem = __BuildControlBootstrapThemeItem()
-        __ctrl.Add(bootstrapItem)
+        items.Add(bootstrapItem)
         Dim silverItem As RadComboBoxItem = __BuildControlSilverThemeItem()
-        __ctrl.Add(silverItem)
+        items.Add(silverItem)
         Dim uniformItem As RadComboBoxItem = __BuildControlUniformThemeItem()
-        __ctrl.Add(uniformItem)
+        items.Add(uniformItem)
         Dim metroItem As RadComboBoxItem = __BuildControlMetroThemeItem()
-        __ctrl.Add(metroItem)
+        items.Add(metroItem)
         Dim blackItem As RadComboBoxItem = __BuildControlBlackThemeItem()
-        __ctrl.Add(blackItem)
+        items.Add(blackItem)
         Dim metroBlackItem As RadComboBoxItem = __BuildControlMetroBlackThemeItem()
-        __ctrl.Add(metroBlackItem)
+        items.Add(metroBlackItem)
         Dim highContrastItem As RadComboBoxItem = __BuildControlHighContrastThemeItem()
-        __ctrl.Add(highContrastItem)
+        items.Add(highContrastItem)
         moonlightItem = __BuildControlMoonlightThemeItem()
-        __ctrl.Add(moonlightItem)
+        items.Add(moonlightItem)
         flatItem = __BuildControlFlatThemeItem()
-        __ctrl.Add(flatItem)
+        items.Add(flatItem)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -619,11 +619,11 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControlStackedItems(__ctrl As ListItemCollection)
+    Private Sub __BuildControlStackedItems(items As ListItemCollection)
         Dim yesItem As ListItem = __BuildControlYesItem()
-        __ctrl.Add(yesItem)
+        items.Add(yesItem)
         Dim noItem As ListItem = __BuildControlNoItem()
-        __ctrl.Add(noItem)
+        items.Add(noItem)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -736,23 +736,23 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControlDurationItems(__ctrl As RadComboBoxItemCollection)
+    Private Sub __BuildControlDurationItems(items As RadComboBoxItemCollection)
         Dim thisMonthItem As RadComboBoxItem = __BuildControlThisMonthItem()
-        __ctrl.Add(thisMonthItem)
+        items.Add(thisMonthItem)
         Dim past30DaysItem As RadComboBoxItem = __BuildControlPast30DaysItem()
-        __ctrl.Add(past30DaysItem)
+        items.Add(past30DaysItem)
         Dim past6MonthsItem As RadComboBoxItem = __BuildControlPast6MonthsItem()
-        __ctrl.Add(past6MonthsItem)
+        items.Add(past6MonthsItem)
         Dim pastYearItem As RadComboBoxItem = __BuildControlPastYearItem()
-        __ctrl.Add(pastYearItem)
+        items.Add(pastYearItem)
         Dim past18MonthsItem As RadComboBoxItem = __BuildControlPast18MonthsItem()
-        __ctrl.Add(past18MonthsItem)
+        items.Add(past18MonthsItem)
         Dim past2YearsItem As RadComboBoxItem = __BuildControlPast2YearsItem()
-        __ctrl.Add(past2YearsItem)
+        items.Add(past2YearsItem)
         Dim past30MonthsItem As RadComboBoxItem = __BuildControlPast30MonthsItem()
-        __ctrl.Add(past30MonthsItem)
+        items.Add(past30MonthsItem)
         Dim past3YearsItem As RadComboBoxItem = __BuildControlPast3YearsItem()
-        __ctrl.Add(past3YearsItem)
+        items.Add(past3YearsItem)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -950,25 +950,25 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         Return codeBlock
     End Function
 
-    Private Sub __RenderRadCodeBlock4(__w As HtmlTextWriter, parameterContainer As Control)
-        __w.Write(vbCrLf & "<script>" & vbCrLf & vbCrLf &
+    Private Sub __RenderRadCodeBlock4(writer As HtmlTextWriter, parameterContainer As Control)
+        writer.Write(vbCrLf & "<script>" & vbCrLf & vbCrLf &
             "    function createChart() {" & vbCrLf & vbCrLf &
             "        //Retrieve the values from the hidden textboxes" & vbCrLf &
             "        var graphType = $('#")
         ' The jQuery selector picks the checked radio inside the rendered list, so the script gets
         ' that item's Value ("area", "line" or "column").
-        __w.Write(StatisticsGraphType.ClientID)
-        __w.Write(" input:checked').val();" & vbCrLf & "        var graphStacked = $('#")
+        writer.Write(StatisticsGraphType.ClientID)
+        writer.Write(" input:checked').val();" & vbCrLf & "        var graphStacked = $('#")
         ' Stacked values reach the script as the strings "True" or "False", not as booleans.
-        __w.Write(StatisticsGraphStacked.ClientID)
-        __w.Write(" input:checked').val();" & vbCrLf & "        var TheReportName = $('#")
+        writer.Write(StatisticsGraphStacked.ClientID)
+        writer.Write(" input:checked').val();" & vbCrLf & "        var TheReportName = $('#")
         ' The report name is read back from the label's rendered element through its client ID.
-        __w.Write(ReportName.ClientID)
+        writer.Write(ReportName.ClientID)
         ' This continues the resource at 3904, where the previous block stopped (1605 + 2299). It
         ' then resumes at 4246 (3904 + 342) and reads to 7191 (4246 + 2945).
-        Me.WriteUTF8ResourceString(__w, 3904, 342, True)
-        __w.Write(Duration.ClientID)
-        Me.WriteUTF8ResourceString(__w, 4246, 2945, True)
+        Me.WriteUTF8ResourceString(writer, 3904, 342, True)
+        writer.Write(Duration.ClientID)
+        Me.WriteUTF8ResourceString(writer, 4246, 2945, True)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1047,10 +1047,10 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Sub __BuildControlTree(__ctrl As admin_passwordresetportal_reporting_trendreport_aspx)
+    Private Sub __BuildControlTree(page As admin_passwordresetportal_reporting_trendreport_aspx)
         ' This is set on the page before any child is added, so view state is always encrypted,
         ' whatever the controls ask for.
-        __ctrl.ViewStateEncryptionMode = ViewStateEncryptionMode.Always
+        page.ViewStateEncryptionMode = ViewStateEncryptionMode.Always
         ' Culture is set before any control is created, so text and number formatting inside the
         ' tree use the chosen culture.
         InitializeCulture()
@@ -1059,7 +1059,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         Dim bodyStart As LiteralControl
         Dim form As HtmlForm
         Dim pageEnd As LiteralControl
-        Dim parser As IParserAccessor = __ctrl
+        Dim parser As IParserAccessor = page
         parser.AddParsedSubObject(pageStart)
         head = __BuildControlHead()
         parser.AddParsedSubObject(head)
