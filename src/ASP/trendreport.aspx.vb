@@ -142,24 +142,19 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' it, so the head has to be a server control.
         Dim head As New HtmlHead("head")
         Dim themeLink As HtmlLink = __BuildControlThemeLink()
-        Dim dataVizLink As HtmlLink
-        Dim scripts As LiteralControl
-        Dim title As HtmlTitle
-        Dim headLiteral As Literal
-        Dim codeBlock As RadCodeBlock
         Dim parser As IParserAccessor = head
         ' Children render in the order they are added: stylesheets, then scripts, then title,
         ' litHead and the code block. The code block comes after the script includes.
         parser.AddParsedSubObject(themeLink)
-        dataVizLink = __BuildControlDataVizLink()
+        Dim dataVizLink As HtmlLink = __BuildControlDataVizLink()
         parser.AddParsedSubObject(dataVizLink)
-        scripts = __BuildControlScripts()
+        Dim scripts As LiteralControl = __BuildControlScripts()
         parser.AddParsedSubObject(scripts)
-        title = __BuildControlTitle()
+        Dim title As HtmlTitle = __BuildControlTitle()
         parser.AddParsedSubObject(title)
-        headLiteral = __BuildControllitHead()
+        Dim headLiteral As Literal = __BuildControllitHead()
         parser.AddParsedSubObject(headLiteral)
-        codeBlock = __BuildControlRadCodeBlock1()
+        Dim codeBlock As RadCodeBlock = __BuildControlRadCodeBlock1()
         parser.AddParsedSubObject(codeBlock)
         Return head
     End Function
@@ -523,7 +518,6 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
     Private Sub __BuildControlThemeItems(items As RadComboBoxItemCollection)
         Dim defaultItem As RadComboBoxItem = __BuildControlDefaultThemeItem()
         items.Add(defaultItem)
-        Dim moonlightItem, flatItem As RadComboBoxItem
         Dim blueOpalItem As RadComboBoxItem = __BuildControlBlueOpalThemeItem()
         items.Add(blueOpalItem)
         Dim bootstrapItem As RadComboBoxItem = __BuildControlBootstrapThemeItem()
@@ -540,9 +534,9 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         items.Add(metroBlackItem)
         Dim highContrastItem As RadComboBoxItem = __BuildControlHighContrastThemeItem()
         items.Add(highContrastItem)
-        moonlightItem = __BuildControlMoonlightThemeItem()
+        Dim moonlightItem As RadComboBoxItem = __BuildControlMoonlightThemeItem()
         items.Add(moonlightItem)
-        flatItem = __BuildControlFlatThemeItem()
+        Dim flatItem As RadComboBoxItem = __BuildControlFlatThemeItem()
         items.Add(flatItem)
     End Sub
 
@@ -872,7 +866,6 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         MainPanel = panel
         panel.ApplyStyleSheetSkin(Me)
         panel.ID = "MainPanel"
-        Dim parser As IParserAccessor
         panel.Width = New Unit(100.0R, UnitType.Percentage)
         panel.Height = New Unit(100.0R, UnitType.Percentage)
         panel.CssClass = "mainPanel"
@@ -880,7 +873,7 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         ' close the surrounding HTML. Moving one control means moving its neighbouring literals
         ' with it.
         Dim containerStart As LiteralControl = __BuildControlContainerStart()
-        parser = panel
+        Dim parser As IParserAccessor = panel
         parser.AddParsedSubObject(containerStart)
         Dim titleImage As Image = __BuildControlImage1()
         parser.AddParsedSubObject(titleImage)
@@ -1001,41 +994,31 @@ Partial Public Class admin_passwordresetportal_reporting_trendreport_aspx
         form1 = form
         form.ID = "form1"
         Dim formStart As LiteralControl = __BuildControlFormStart()
-        Dim hiddenBox As TextBox
-        Dim formEnd As LiteralControl
-        Dim scriptManager As RadScriptManager
-        Dim afterScriptManager As LiteralControl
-        Dim ajaxManager As RadAjaxManager
-        Dim outerStart As LiteralControl
-        Dim panel As RadAjaxPanel
-        Dim outerEnd As LiteralControl
-        Dim codeBlock As RadCodeBlock
-        Dim hiddenFields As LiteralControl
         Dim parser As IParserAccessor = form
         parser.AddParsedSubObject(formStart)
         ' The script manager is added before the Ajax manager, panel and combo boxes, because
         ' those controls need it to exist first.
-        scriptManager = __BuildControlRadScriptManager1()
+        Dim scriptManager As RadScriptManager = __BuildControlRadScriptManager1()
         parser.AddParsedSubObject(scriptManager)
-        afterScriptManager = __BuildControlAfterScriptManager()
+        Dim afterScriptManager As LiteralControl = __BuildControlAfterScriptManager()
         parser.AddParsedSubObject(afterScriptManager)
-        ajaxManager = __BuildControlRadAjaxManager1()
+        Dim ajaxManager As RadAjaxManager = __BuildControlRadAjaxManager1()
         parser.AddParsedSubObject(ajaxManager)
-        outerStart = __BuildControlOuterStart()
+        Dim outerStart As LiteralControl = __BuildControlOuterStart()
         parser.AddParsedSubObject(outerStart)
-        panel = __BuildControlMainPanel()
+        Dim panel As RadAjaxPanel = __BuildControlMainPanel()
         parser.AddParsedSubObject(panel)
-        outerEnd = __BuildControlOuterEnd()
+        Dim outerEnd As LiteralControl = __BuildControlOuterEnd()
         parser.AddParsedSubObject(outerEnd)
         ' The code block renders after MainPanel, so the controls whose IDs it embeds are already
         ' in the page above the script.
-        codeBlock = __BuildControlRadCodeBlock4()
+        Dim codeBlock As RadCodeBlock = __BuildControlRadCodeBlock4()
         parser.AddParsedSubObject(codeBlock)
-        hiddenFields = __BuildControlHiddenFields()
+        Dim hiddenFields As LiteralControl = __BuildControlHiddenFields()
         parser.AddParsedSubObject(hiddenFields)
-        hiddenBox = __BuildControlgraphStyle()
+        Dim hiddenBox As TextBox = __BuildControlgraphStyle()
         parser.AddParsedSubObject(hiddenBox)
-        formEnd = __BuildControlFormEnd()
+        Dim formEnd As LiteralControl = __BuildControlFormEnd()
         parser.AddParsedSubObject(formEnd)
         Return form
     End Function
