@@ -17,7 +17,7 @@ Public Class ChartDataTests
         Dim response = Fetch(reportType, duration)
         Assert.Equal(HttpStatusCode.OK, response.StatusCode)
         Return New JavaScriptSerializer().Deserialize(Of List(Of Dictionary(Of String, Object)))(response.Content.ReadAsStringAsync().Result).
-            Select(Function(p) Tuple.Create(Date.ParseExact(CStr(p("Period")), "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture), CInt(p("Count")))).ToList()
+            Select(Function(p) Tuple.Create(Date.ParseExact(p("Period"), "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture), CInt(p("Count")))).ToList()
     End Function
 
     <Fact>

@@ -19,10 +19,10 @@ Namespace Passwordstate
             Dim reportType As String = VirtualPathUtility.GetFileName(context.Request.Path)
             Dim duration As Integer
             If userID Is Nothing OrElse Not SecurityAdmin.QueryIfSecurityAdminRole(userID.Replace("¿", "\"), "PS Reporting") Then
-                context.Response.StatusCode = 403
+                context.Response.StatusCode = Net.HttpStatusCode.Forbidden
             ElseIf Not ReportTypes.Contains(reportType) OrElse
                 Not Integer.TryParse(context.Request.QueryString("Duration"), NumberStyles.None, CultureInfo.InvariantCulture, duration) Then
-                context.Response.StatusCode = 400
+                context.Response.StatusCode = Net.HttpStatusCode.BadRequest
             Else
                 context.Response.ContentType = "application/json"
                 context.Response.Write(New JavaScriptSerializer().Serialize(Points(reportType, duration, Date.Today)))
